@@ -236,6 +236,21 @@ public class cBurnerClass : _cBurner, cBurner, __cBurner_Event
 	[MethodImpl(MethodImplOptions.InternalCall)]
 	[DispId(1610809374)]
 	public virtual extern void About();
+
+	public virtual extern event __cBurner_BurnerErrorEventHandler BurnerError;
+	public virtual extern event __cBurner_BurnerDoneBurnEventHandler BurnerDoneBurn;
+	public virtual extern event __cBurner_BurnerCanceledEventHandler BurnerCanceled;
+	public virtual extern event __cBurner_BurnerEndEventHandler BurnerEnd;
+	public virtual extern event __cBurner_BurnerCheckingEventHandler BurnerChecking;
+	public virtual extern event __cBurner_BurnerWritingEventHandler BurnerWriting;
+	public virtual extern event __cBurner_BurnerFinalizationEventHandler BurnerFinalization;
+	public virtual extern event __cBurner_BurnerInitializingEventHandler BurnerInitializing;
+	public virtual extern event __cBurner_BurnerCompletedEventHandler BurnerCompleted;
+	public virtual extern event __cBurner_BurnerStartBurningEventHandler BurnerStartBurning;
+	public virtual extern event __cBurner_FileSystemInfoEventHandler FileSystemInfo;
+	public virtual extern event __cBurner_FileSystemAddTreeEventHandler FileSystemAddTreeEvent;
+	public virtual extern event __cBurner_FileSystemAddFileEventHandler FileSystemAddFileEvent;
+	public virtual extern event __cBurner_FileSystemAddImageEventHandler FileSystemAddImage;
 }
 /// <summary>
 /// Hidden default interface. Beyond _cBurner it carries the properties IsBurning, BurnerAppName,
