@@ -171,35 +171,36 @@ namespace BurnerStandIn
 
         private IEnumerable<object> DiscStages(string[] files, string[] trees, string disc)
         {
-            int fileCount = files.Length;
-            int dirCount = trees.Length;
-            foreach (string tree in trees)
-            {
-                fileCount += Directory.GetFiles(Folder(tree), "*", SearchOption.AllDirectories).Length;
-                dirCount += Directory.GetDirectories(Folder(tree), "*", SearchOption.AllDirectories).Length;
-            }
-            Raise(s => s.FileSystemInfo(fileCount, dirCount));
-            yield return null;
-
-            Raise(s => s.BurnerInitializing());
-            CDBuilder builder = new CDBuilder { VolumeIdentifier = FileSystemVolumeName, UseJoliet = FileSystemTypeJOLIET };
+            // Each entry is a path in the image and its file on disk, or null for a folder.
+            List<KeyValuePair<string, string>> entries = new List<KeyValuePair<string, string>>();
             foreach (string file in files)
             {
-                builder.AddFile(Path.GetFileName(file), file);
+                entries.Add(new KeyValuePair<string, string>(Path.GetFileName(file), file));
             }
             foreach (string tree in trees)
             {
                 string folder = Folder(tree);
                 string name = Path.GetFileName(folder);
-                builder.AddDirectory(name);
+                entries.Add(new KeyValuePair<string, string>(name, null));
                 foreach (string dir in Directory.GetDirectories(folder, "*", SearchOption.AllDirectories))
                 {
-                    builder.AddDirectory(name + dir.Substring(folder.Length).Replace('/', '\\'));
+                    entries.Add(new KeyValuePair<string, string>(name + dir.Substring(folder.Length).Replace('/', '\\'), null));
                 }
                 foreach (string file in Directory.GetFiles(folder, "*", SearchOption.AllDirectories))
                 {
-                    builder.AddFile(name + file.Substring(folder.Length).Replace('/', '\\'), file);
+                    entries.Add(new KeyValuePair<string, string>(name + file.Substring(folder.Length).Replace('/', '\\'), file));
                 }
+            }
+            int fileCount = entries.FindAll(entry => entry.Value != null).Count;
+            Raise(s => s.FileSystemInfo(fileCount, entries.Count - fileCount));
+            yield return null;
+
+            Raise(s => s.BurnerInitializing());
+            CDBuilder builder = new CDBuilder { VolumeIdentifier = FileSystemVolumeName, UseJoliet = FileSystemTypeJOLIET };
+            foreach (KeyValuePair<string, string> entry in entries)
+            {
+                if (entry.Value == null) builder.AddDirectory(entry.Key);
+                else builder.AddFile(entry.Key, entry.Value);
             }
             yield return null;
 
