@@ -9,6 +9,7 @@ using System.IO;
 using System.Runtime.InteropServices;
 using System.Runtime.InteropServices.ComTypes;
 using System.Threading;
+using System.Threading.Tasks;
 using Burner_ActiveX;
 using DiscUtils.Iso9660;
 
@@ -16,8 +17,9 @@ namespace BurnerStandIn
 {
     /// <summary>
     /// The control and its one connection point, for __cBurner. Each stage of a burn is a step
-    /// posted to the calling thread's SynchronizationContext, so its events reach that thread and
-    /// a cancel can come between two steps.
+    /// posted to the calling thread's SynchronizationContext, so its events reach that thread. The
+    /// next step is posted after a short wait, so that thread's queue runs empty between two steps
+    /// and a click (a cancel) or a paint is handled there.
     /// </summary>
     [ProgId("Burner_ActiveX.cBurner")]
     public class cBurner : cBurner___v0, IConnectionPointContainer, IConnectionPoint
@@ -155,7 +157,7 @@ namespace BurnerStandIn
                     }
                     else if (steps.MoveNext())
                     {
-                        context.Post(next, null);
+                        Task.Delay(1).ContinueWith(__ => context.Post(next, null));
                     }
                 }
                 catch (Exception ex)
