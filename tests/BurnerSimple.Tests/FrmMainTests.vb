@@ -118,14 +118,26 @@ Public Class FrmMainTests
 
 	<Fact>
 	Public Sub CancelStopsTheBurnBeforeTheDiscIsWritten()
-		Dim a As String = MakeFile("a.txt", "a")
-		Main.List1.Items.Add(a)
-		Main.cmdBurn.PerformClick()
-		Main.cmdCancel.PerformClick()
-		Assert.False(Main.cmdCancel.Enabled)
-		Pump(Function() Main.Text1.Text.Contains("BurnerEnd"))
+		' Cancel is clicked from a timer tick, as a person clicks it, while the burn runs: the tick
+		' is due from FileSystemInfo on, and it is handled only where the form's queue runs empty.
+		For i As Integer = 1 To 200
+			MakeFile("tree/" & (i Mod 10) & "/" & i & ".txt", "x")
+		Next
+		Main.List1.Items.Add(Path.Combine(Root, "tree") & "\")
+		Dim timer As New System.Windows.Forms.Timer With {.Interval = 1}
+		Dim cancelStaysEnabled As Boolean = True
+		AddHandler timer.Tick, Sub()
+			timer.Stop()
+			Main.cmdCancel.PerformClick()
+			cancelStaysEnabled = Main.cmdCancel.Enabled
+		End Sub
+		AddHandler Main.cBurner1.FileSystemInfo, Sub() timer.Start()
+		BurnAndWait(Main.cmdBurn)
+		timer.Dispose()
 
-		Assert.Equal(Log("Add File:" & a, "Canceling operation.. please wait.", "BurnerCanceled", "BurnerEnd"), Main.Text1.Text)
+		Assert.False(cancelStaysEnabled)
+		Assert.DoesNotContain("BurnerStartBurning", Main.Text1.Text)
+		Assert.EndsWith(Log("Canceling operation.. please wait.", "BurnerCanceled", "BurnerEnd"), Main.Text1.Text)
 		Assert.False(File.Exists(Disc("DriveA")))
 		Assert.True(Main.cmdBurn.Enabled)
 	End Sub
