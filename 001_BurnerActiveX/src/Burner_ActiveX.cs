@@ -371,10 +371,11 @@ namespace Burner_ActiveX
                             // drops the connection point so the next attach runs Init again.
                             if (count_ == 1)
                             {
-                                // This releases the runtime callable wrapper for the connection
-                                // point. m_ConnectionPoint must not be used afterwards, which is
-                                // why it is nulled next.
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                // This releases the runtime callable wrapper for a COM connection
+                                // point; ReleaseComObject throws for any other. m_ConnectionPoint
+                                // must not be used afterwards, which is why it is nulled next.
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -432,7 +433,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -488,7 +490,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -543,7 +546,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -598,7 +602,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -653,7 +658,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -708,7 +714,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -763,7 +770,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -818,7 +826,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -873,7 +882,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -929,7 +939,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -984,7 +995,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -1039,7 +1051,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -1094,7 +1107,8 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }

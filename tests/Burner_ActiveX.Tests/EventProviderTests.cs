@@ -32,6 +32,15 @@ namespace Burner_ActiveX.Tests
             events.FileSystemAddFileEvent -= sFile => heard.Add("unknown");
             Burner.FileSystemAddFile("b");
             Assert.Equal(new[] { "second b", "first b" }, heard);
+
+            // Removing the last one disconnects, and the next handler connects again.
+            heard.Clear();
+            events.FileSystemAddFileEvent -= second;
+            events.FileSystemAddFileEvent -= first;
+            Burner.FileSystemAddFile("c");
+            events.FileSystemAddFileEvent += second;
+            Burner.FileSystemAddFile("d");
+            Assert.Equal(new[] { "second d" }, heard);
         }
 
         [Fact]
