@@ -52,17 +52,17 @@ namespace Burner_ActiveX
 
         
         /// <summary>
-        /// theErrorMsg is passed by reference, so a handler may replace the message and the new
+        /// sErrDescription is passed by reference, so a handler may replace the message and the new
         /// value goes back to the component. With no handler attached, the message comes back
         /// unchanged.
         /// </summary>
-        public void BurnerError(System.String theDevice, ref System.String theErrorMsg)
+        public void BurnerError(System.String lErrReturn, ref System.String sErrDescription)
         {
             // A null delegate means this helper was advised for a different event. The call is
             // then a silent no-op, not an error.
             if (this.m_BurnerErrorDelegate != null)
             {
-                this.m_BurnerErrorDelegate(theDevice, ref theErrorMsg);
+                this.m_BurnerErrorDelegate(lErrReturn, ref sErrDescription);
             }
             else
             {
@@ -114,13 +114,13 @@ namespace Burner_ActiveX
             }
         }
         /// <summary>
-        /// ID is passed through unchanged; its meaning is set by the component.
+        /// lPercent is passed through unchanged; its range is set by the component.
         /// </summary>
-        public void BurnerWriting(Int32 ID)
+        public void BurnerWriting(Int32 lPercent)
         {
             if (this.m_BurnerWritingDelegate != null)
             {
-                this.m_BurnerWritingDelegate(ID);
+                this.m_BurnerWritingDelegate(lPercent);
             }
             else
             {
@@ -174,44 +174,44 @@ namespace Burner_ActiveX
         /// <summary>
         /// Both values are forwarded as received, with no range check.
         /// </summary>
-        public void FileSystemInfo(Int32 BlockSize, Int32 Blocks)
+        public void FileSystemInfo(Int32 lFilesToBurn, Int32 lDirsToBurn)
         {
             if (this.m_FileSystemInfoDelegate != null)
             {
-                this.m_FileSystemInfoDelegate(BlockSize, Blocks);
+                this.m_FileSystemInfoDelegate(lFilesToBurn, lDirsToBurn);
             }
             else
             {
                 return;
             }
         }
-        public void FileSystemAddTree(System.String Path)
+        public void FileSystemAddTree(System.String sTree)
         {
             if (this.m_FileSystemAddTreeDelegate != null)
             {
-                this.m_FileSystemAddTreeDelegate(Path);
+                this.m_FileSystemAddTreeDelegate(sTree);
             }
             else
             {
                 return;
             }
         }
-        public void FileSystemAddFile(System.String Path)
+        public void FileSystemAddFile(System.String sFile)
         {
             if (this.m_FileSystemAddFileDelegate != null)
             {
-                this.m_FileSystemAddFileDelegate(Path);
+                this.m_FileSystemAddFileDelegate(sFile);
             }
             else
             {
                 return;
             }
         }
-        public void FileSystemAddImage(System.String Path)
+        public void FileSystemAddImage(System.String sImage)
         {
             if (this.m_FileSystemAddImageDelegate != null)
             {
-                this.m_FileSystemAddImageDelegate(Path);
+                this.m_FileSystemAddImageDelegate(sImage);
             }
             else
             {
