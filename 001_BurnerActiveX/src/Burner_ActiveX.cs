@@ -299,7 +299,7 @@ namespace Burner_ActiveX
             // the component's type library, or the lookup below fails.
             System.Guid g = new System.Guid(new byte[] { 0x2D, 0x2C, 0xCB, 0xA7, 0x3F, 0x8D, 0x73, 0x42, 0x95, 0xAB, 0x59, 0x8B, 0x4D, 0x4A, 0x90, 0x5F });
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCPOut);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCPOut;
+            m_ConnectionPoint = pCPOut;
             // A new list is created here only, so a list discarded after the last removal is
             // replaced on the next attach.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -330,7 +330,7 @@ namespace Burner_ActiveX
                 helper.m_dwCookie = cookie;
                 // Only this one delegate field is set. The helper's other callbacks stay null and
                 // return without doing anything when the component raises them.
-                helper.m_BurnerErrorDelegate = (__cBurner_BurnerErrorEventHandler)h;
+                helper.m_BurnerErrorDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -357,10 +357,10 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
                         // Delegate equality compares the target and method, so a new delegate
                         // built from the same method on the same object matches the stored one.
-                        if (s.m_BurnerErrorDelegate != null && ((System.Delegate)s.m_BurnerErrorDelegate).Equals(h))
+                        if (s.m_BurnerErrorDelegate != null && s.m_BurnerErrorDelegate.Equals(h))
                         {
                             // The helper leaves the list before Unadvise. If Unadvise throws, the
                             // list no longer refers to that connection.
@@ -404,7 +404,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerDoneBurnDelegate = (__cBurner_BurnerDoneBurnEventHandler)h;
+                helper.m_BurnerDoneBurnDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -426,8 +426,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerDoneBurnDelegate != null && ((System.Delegate)s.m_BurnerDoneBurnDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerDoneBurnDelegate != null && s.m_BurnerDoneBurnDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -462,7 +462,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerCanceledDelegate = (__cBurner_BurnerCanceledEventHandler)h;
+                helper.m_BurnerCanceledDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -483,8 +483,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerCanceledDelegate != null && ((System.Delegate)s.m_BurnerCanceledDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerCanceledDelegate != null && s.m_BurnerCanceledDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -518,7 +518,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerEndDelegate = (__cBurner_BurnerEndEventHandler)h;
+                helper.m_BurnerEndDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -539,8 +539,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerEndDelegate != null && ((System.Delegate)s.m_BurnerEndDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerEndDelegate != null && s.m_BurnerEndDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -574,7 +574,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerCheckingDelegate = (__cBurner_BurnerCheckingEventHandler)h;
+                helper.m_BurnerCheckingDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -595,8 +595,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerCheckingDelegate != null && ((System.Delegate)s.m_BurnerCheckingDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerCheckingDelegate != null && s.m_BurnerCheckingDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -630,7 +630,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerWritingDelegate = (__cBurner_BurnerWritingEventHandler)h;
+                helper.m_BurnerWritingDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -651,8 +651,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerWritingDelegate != null && ((System.Delegate)s.m_BurnerWritingDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerWritingDelegate != null && s.m_BurnerWritingDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -686,7 +686,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerFinalizationDelegate = (__cBurner_BurnerFinalizationEventHandler)h;
+                helper.m_BurnerFinalizationDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -707,8 +707,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerFinalizationDelegate != null && ((System.Delegate)s.m_BurnerFinalizationDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerFinalizationDelegate != null && s.m_BurnerFinalizationDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -742,7 +742,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerInitializingDelegate = (__cBurner_BurnerInitializingEventHandler)h;
+                helper.m_BurnerInitializingDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -763,8 +763,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerInitializingDelegate != null && ((System.Delegate)s.m_BurnerInitializingDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerInitializingDelegate != null && s.m_BurnerInitializingDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -798,7 +798,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerCompletedDelegate = (__cBurner_BurnerCompletedEventHandler)h;
+                helper.m_BurnerCompletedDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -819,8 +819,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerCompletedDelegate != null && ((System.Delegate)s.m_BurnerCompletedDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerCompletedDelegate != null && s.m_BurnerCompletedDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -854,7 +854,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_BurnerStartBurningDelegate = (__cBurner_BurnerStartBurningEventHandler)h;
+                helper.m_BurnerStartBurningDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -875,8 +875,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_BurnerStartBurningDelegate != null && ((System.Delegate)s.m_BurnerStartBurningDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_BurnerStartBurningDelegate != null && s.m_BurnerStartBurningDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -911,7 +911,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_FileSystemInfoDelegate = (__cBurner_FileSystemInfoEventHandler)h;
+                helper.m_FileSystemInfoDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -932,8 +932,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_FileSystemInfoDelegate != null && ((System.Delegate)s.m_FileSystemInfoDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_FileSystemInfoDelegate != null && s.m_FileSystemInfoDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -967,7 +967,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_FileSystemAddTreeDelegate = (__cBurner_FileSystemAddTreeEventHandler)h;
+                helper.m_FileSystemAddTreeDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -988,8 +988,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_FileSystemAddTreeDelegate != null && ((System.Delegate)s.m_FileSystemAddTreeDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_FileSystemAddTreeDelegate != null && s.m_FileSystemAddTreeDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -1023,7 +1023,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_FileSystemAddFileDelegate = (__cBurner_FileSystemAddFileEventHandler)h;
+                helper.m_FileSystemAddFileDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -1044,8 +1044,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_FileSystemAddFileDelegate != null && ((System.Delegate)s.m_FileSystemAddFileDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_FileSystemAddFileDelegate != null && s.m_FileSystemAddFileDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
@@ -1079,7 +1079,7 @@ namespace Burner_ActiveX
                 int cookie = 0;
                 m_ConnectionPoint.Advise(helper, out cookie);
                 helper.m_dwCookie = cookie;
-                helper.m_FileSystemAddImageDelegate = (__cBurner_FileSystemAddImageEventHandler)h;
+                helper.m_FileSystemAddImageDelegate = h;
                 m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -1100,8 +1100,8 @@ namespace Burner_ActiveX
                     int count_ = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count_; ++i)
                     {
-                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[(int)i];
-                        if (s.m_FileSystemAddImageDelegate != null && ((System.Delegate)s.m_FileSystemAddImageDelegate).Equals(h))
+                        __cBurner_SinkHelper s = (__cBurner_SinkHelper)m_aEventSinkHelpers[i];
+                        if (s.m_FileSystemAddImageDelegate != null && s.m_FileSystemAddImageDelegate.Equals(h))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
