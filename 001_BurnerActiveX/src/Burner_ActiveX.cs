@@ -295,9 +295,9 @@ namespace Burner_ActiveX
         private void Init()
         {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pCPOut = null;
-            // This GUID identifies the event interface the sink helpers implement. It must match
+            // The GUID of __cBurner, the event interface the sink helpers implement. It must match
             // the component's type library, or the lookup below fails.
-            System.Guid g = new System.Guid(new byte[] { 0x2D, 0x2C, 0xCB, 0xA7, 0x3F, 0x8D, 0x73, 0x42, 0x95, 0xAB, 0x59, 0x8B, 0x4D, 0x4A, 0x90, 0x5F });
+            System.Guid g = typeof(__cBurner).GUID;
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCPOut);
             m_ConnectionPoint = pCPOut;
             // A new list is created here only, so a list discarded after the last removal is
