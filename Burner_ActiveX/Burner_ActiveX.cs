@@ -618,7 +618,7 @@ namespace Burner_ActiveX
             }
         }
         /// <summary>
-        /// Same pattern as add_BurnerError; the handler receives the ID passed to BurnerWriting.
+        /// Same pattern as add_BurnerError; the handler receives the lPercent of BurnerWriting.
         /// </summary>
         public void add_BurnerWriting(__cBurner_BurnerWritingEventHandler h)
         {
@@ -898,7 +898,7 @@ namespace Burner_ActiveX
             }
         }
         /// <summary>
-        /// Same pattern as add_BurnerError; the handler gets the block size and block count
+        /// Same pattern as add_BurnerError; the handler gets the file and folder counts
         /// unchanged.
         /// </summary>
         public void add_FileSystemInfo(__cBurner_FileSystemInfoEventHandler h)
