@@ -371,11 +371,10 @@ namespace Burner_ActiveX
                             // drops the connection point so the next attach runs Init again.
                             if (count_ == 1)
                             {
-                                // This releases the runtime callable wrapper for a COM connection
-                                // point; ReleaseComObject throws for any other. m_ConnectionPoint
-                                // must not be used afterwards, which is why it is nulled next.
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                // This releases the runtime callable wrapper of a COM connection
+                                // point. m_ConnectionPoint must not be used afterwards, which is
+                                // why it is nulled next.
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -433,8 +432,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -490,8 +488,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -546,8 +543,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -602,8 +598,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -658,8 +653,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -714,8 +708,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -770,8 +763,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -826,8 +818,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -882,8 +873,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -939,8 +929,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -995,8 +984,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -1051,8 +1039,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -1107,8 +1094,7 @@ namespace Burner_ActiveX
                             m_ConnectionPoint.Unadvise(s.m_dwCookie);
                             if (count_ == 1)
                             {
-                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                ReleaseComConnectionPoint();
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }

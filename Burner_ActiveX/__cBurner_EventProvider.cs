@@ -80,9 +80,20 @@ namespace Burner_ActiveX
         }
 
         /// <summary>
+        /// Releases the connection point where it is a COM object; ReleaseComObject throws for
+        /// any other.
+        /// </summary>
+        private void ReleaseComConnectionPoint()
+        {
+            if (Marshal.IsComObject(m_ConnectionPoint))
+            {
+                Marshal.ReleaseComObject(m_ConnectionPoint);
+            }
+        }
+
+        /// <summary>
         /// The cleanup that Dispose runs: unadvises every sink helper still in the list, releases
-        /// the connection point and leaves the provider "not connected". Only a COM connection
-        /// point is released; ReleaseComObject throws for any other.
+        /// the connection point and leaves the provider "not connected".
         /// </summary>
         private void Finalize()
         {
@@ -95,10 +106,7 @@ namespace Burner_ActiveX
                     {
                         m_ConnectionPoint.Unadvise(s.m_dwCookie);
                     }
-                    if (Marshal.IsComObject(m_ConnectionPoint))
-                    {
-                        Marshal.ReleaseComObject(m_ConnectionPoint);
-                    }
+                    ReleaseComConnectionPoint();
                     m_ConnectionPoint = null;
                     m_aEventSinkHelpers = null;
                 }
